@@ -90,3 +90,19 @@ Partial Friend NotInheritable Class SettingsHero
         End Set
     End Property
 End Class
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.GetToTheSuperBoss.SettingsHero
+            Get
+                Return Global.GetToTheSuperBoss.SettingsHero.Default
+            End Get
+        End Property
+    End Module
+End Namespace

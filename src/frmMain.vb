@@ -59,7 +59,7 @@ Public Class frmMain
         picBoss.Width = picEnemy.Width * 2
         picBoss.Height = picEnemy.Height * 2
         picBoss.SizeMode = PictureBoxSizeMode.StretchImage
-        picBoss.Load(Application.StartupPath + "\Assets\BOSS.png")
+        picBoss.Load(IO.Path.Combine(Application.StartupPath, "Assets", "BOSS.png"))
 
         labelBossWarning.Visible = False
         progBossHealth.Visible = False
