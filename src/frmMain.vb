@@ -438,7 +438,9 @@ Public Class frmMain
 
     Private Sub frmMain_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-
+        ' Mono raises no PreviewKeyDown on a form, so the shot is fired here too; on Windows the
+        ' preview has already fired it and this call finds the shot visible.
+        allowPlayerAttack()
         allowPlayerMove()
     End Sub
 
