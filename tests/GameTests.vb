@@ -174,6 +174,7 @@ Module GameTests
         Dim game = StartedGame()
         ParkEnemies(game)
         Hold("space")
+        Check(game.picAttack.Visible, "Space fired no shot")
         CallMethod(game, "allowAttackToTravel")
         Dim flying = game.picAttack.Location
         Hold("space")
