@@ -41,7 +41,7 @@ Partial Class OpenCredits
         '
         'MainLayoutPanel
         '
-        Me.MainLayoutPanel.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.MainLayoutPanel.BackColor = System.Drawing.Color.Black
         Me.MainLayoutPanel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.MainLayoutPanel.CellBorderStyle = System.Windows.Forms.TableLayoutPanelCellBorderStyle.Inset
         Me.MainLayoutPanel.ColumnCount = 2

@@ -192,6 +192,8 @@ Public Class frmMain
         While warningTimer.ElapsedMilliseconds < 5000
             If warningTimer.ElapsedMilliseconds > 1000 Then
                 Me.Refresh()
+                ' Mono's Refresh paints only the form itself, so each child is painted too.
+                For Each c As Control In Controls : c.Update() : Next
                 'tracks BOSS position
                 picBoss.Top += 3
                 warningTimer.Restart()
