@@ -22,8 +22,8 @@ Public Class frmMain
     ''' </summary>
     Dim gILevel As Integer = 0
     ''' <summary>
-    ''' Set by any hero hit; the loop keeps running, and each tick only shows and focuses the retry
-    ''' button.
+    ''' Set by any hero hit; the loop keeps running, but each tick only shows and focuses the retry
+    ''' button, and the keys no longer move or fire.
     ''' </summary>
     Dim gameOver As Boolean = False
     ''' <summary>
@@ -94,6 +94,7 @@ Public Class frmMain
         If gameOver = True Then
             btnRetry.Visible = True
             btnRetry.Focus()
+            Return
         End If
 
         ' The shot is moved before collisions are tested, so hits use this tick's position.
@@ -440,6 +441,7 @@ Public Class frmMain
 
     Private Sub frmMain_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
+        If gameOver Then Return
         ' Mono raises no PreviewKeyDown on a form, so the shot is fired here too; on Windows the
         ' preview has already fired it and this call finds the shot visible.
         allowPlayerAttack()
@@ -447,6 +449,7 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles Me.PreviewKeyDown
+        If gameOver Then Return
         ' Runs on any key's preview, but it fires only while Space is down.
         allowPlayerAttack()
     End Sub
@@ -510,9 +513,14 @@ Public Class frmMain
         enemyList.Clear()
         gameOver = False
 
-        ' Removes all controls, picBoss too; InitializeComponent recreates the designer controls,
-        ' and the load handler resets picBoss and skips the credits.
+        ' Removes all controls, picBoss too, and disposes all but picBoss; InitializeComponent
+        ' recreates the designer controls, and the load handler resets picBoss and skips the credits.
+        Dim removed(Me.Controls.Count - 1) As Control
+        Me.Controls.CopyTo(removed, 0)
         Me.Controls.Clear()
+        For Each c As Control In removed
+            If c IsNot picBoss Then c.Dispose()
+        Next
         Me.InitializeComponent()
 
         frmMain_Load(e, e)

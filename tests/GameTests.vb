@@ -58,6 +58,10 @@ Module GameTests
         Dim game = StartedGame(keepLoop:=True)
         Check(Pump(20000, Function() game.btnRetry.Visible), "no enemy ended the game")
         Check(Not game.picHero.Visible AndAlso game.btnRetry.Focused, "the hero is shown or Retry has no focus")
+        ' After the hit the game stands still and the dead hero takes no keys.
+        Dim enemy = Enemies(game)(0), top = enemy.Top, left = game.picHero.Left
+        Hold("Right")
+        Check(enemy.Top = top AndAlso game.picHero.Left = left, "the game ran on after the hero was hit")
 
         ' A boss shot meeting the hero ends the game too.
         game.Dispose()
@@ -72,7 +76,9 @@ Module GameTests
     Public Sub Retry()
         Dim game = StartedGame(keepLoop:=True)
         Check(Pump(20000, Function() game.btnRetry.Visible), "the game did not end")
+        Dim clone = Enemies(game)(0)
         Press("space")
+        Check(clone.IsDisposed, "Retry left the last game's enemies undisposed")
         Check(game.btnStart.Visible AndAlso Not game.btnRetry.Visible AndAlso game.picHero.Visible, "Retry did not rebuild the form")
         Check(Enemies(game).Count = 0 AndAlso Not game.GameLoop.Enabled, "Retry left the last game running")
         Check(Not Application.OpenForms.OfType(Of OpenCredits).Any(), "Retry replayed the credits")
@@ -83,6 +89,8 @@ Module GameTests
     Public Sub Boss()
         Dim game = StartedGame(keepLoop:=True)
         Dim picBoss = GetField(Of PictureBox)(game, "picBoss")
+        ' The hero stands right of where the enemies fall, so it lives to meet the boss.
+        game.picHero.Left = game.respawnContainer.Width
         ' The boss comes at 35 s of play, and its entrance blocks for about 17 s.
         Check(Pump(80000, Function() game.Controls.Contains(picBoss)), "the boss never came")
         Check(GetField(Of Stopwatch)(game, "BossTimer").ElapsedMilliseconds > 35000, "the boss came before 35 s")
