@@ -3,7 +3,7 @@
 ' that it swaps the enemies for the boss and moves the boss and its shots. Key events move the
 ' hero and fire the shot by reading key state through the WPF Keyboard class. The Start button
 ' must run first, since it builds enemyList and starts BossTimer and GameLoop. Taking the boss
-' health bar to zero stops the loop, and EndCutScenePLay then closes the form.
+' health bar to zero stops the loop, and EndCutScenePlay then closes the form.
 Imports System.Windows.Input
 Public Class frmMain
     ''' <summary>
@@ -85,9 +85,9 @@ Public Class frmMain
         btnStart.Focus()
     End Sub
     Private Sub PlayOpeningCredits()
-        Dim openingcreadits As New OpenCredits
+        Dim openingCredits As New OpenCredits
         ' ShowDialog blocks until the credits form closes, so the game form waits behind it.
-        openingcreadits.ShowDialog()
+        openingCredits.ShowDialog()
     End Sub
 
     Private Sub GameLoop_Tick(sender As Object, e As EventArgs) Handles GameLoop.Tick
@@ -110,13 +110,13 @@ Public Class frmMain
             ' because picEnemy is then disabled.
             If disabledEnemy() = True Then
                 allowBossAttackToTravel()
-                allowBossExAttck()
-                allowBossMovemnt()
+                allowBossExAttack()
+                allowBossMovement()
             End If
         End If
     End Sub
 
-    Private Sub allowBossMovemnt()
+    Private Sub allowBossMovement()
         ' Moves 8 px right each tick; past the right edge it jumps back by the form width, so it
         ' re-enters from the left, partly off screen.
         picBoss.Left += 8
@@ -124,10 +124,10 @@ Public Class frmMain
             picBoss.Left -= Me.Width
         End If
     End Sub
-    Private Sub allowBossRecieveDmg()
+    Private Sub allowBossReceiveDmg()
 
     End Sub
-    Private Sub allowBossExAttck()
+    Private Sub allowBossExAttack()
         ' Only one boss shot is in flight at a time. With health above 60 it fires picBatk1; from
         ' 60 down it fires picBatk2, so after 8 hits (100 minus 40) the larger shot takes over.
         If picBatk1.Visible = False AndAlso picBatk2.Visible = False Then
@@ -306,7 +306,7 @@ Public Class frmMain
                 progBossHealth.Value -= 5
                 If progBossHealth.Value = 0 Then
                     GameLoop.Stop()
-                    EndCutScenePLay()
+                    EndCutScenePlay()
                 End If
             End If
         End If
@@ -323,7 +323,7 @@ Public Class frmMain
             ExAttack2Rect.Location = picBatk2.Location
             ExAttack2Rect.Size = picBatk2.Size
 
-            'hero rectabgle
+            'hero rectangle
             heroRect2.Location = picHero.Location
             heroRect2.Size = picHero.Size
             Dim C1 As Boolean = CheckCollision(ExAttack1Rect, heroRect2)
@@ -343,7 +343,7 @@ Public Class frmMain
     ''' Blocking cutscene: the hero steps up 8 px every 300 ms until it meets the door. From Y 396
     ''' the door's bottom at 59 needs 43 steps, about 13 seconds, before the form closes.
     ''' </summary>
-    Private Sub EndCutScenePLay()
+    Private Sub EndCutScenePlay()
         'will play ending cutscene of player walking then playing some sound
         Dim movedoorCutScene As New Stopwatch
         picHero.Location = playerEndCutSceneLocation

@@ -100,10 +100,10 @@ Module GameTests
         Check(Pump(3000, Function() game.picBatk1.Visible AndAlso Not game.picBatk2.Visible), "the boss does not fire picBatk1")
         game.GameLoop.Stop()
         Dim left = picBoss.Left
-        CallMethod(game, "allowBossMovemnt")
+        CallMethod(game, "allowBossMovement")
         Check(picBoss.Left = left + 8, "the boss did not move 8 px")
         picBoss.Left = game.Width - picBoss.Width - 7
-        CallMethod(game, "allowBossMovemnt")
+        CallMethod(game, "allowBossMovement")
         Check(picBoss.Left = 1 - picBoss.Width, "the boss did not wrap at the right edge")
     End Sub
 
@@ -155,12 +155,12 @@ Module GameTests
     Public Sub BossShotSwitchesAt60Health()
         Dim game = NewGame()
         game.progBossHealth.Value = 61
-        CallMethod(game, "allowBossExAttck")
+        CallMethod(game, "allowBossExAttack")
         Check(game.picBatk1.Visible AndAlso Not game.picBatk2.Visible, "above 60 the boss did not fire picBatk1")
         Check(game.picBatk1.Location = GetField(Of PictureBox)(game, "picBoss").Location, "picBatk1 did not leave from the boss")
         game.picBatk1.Visible = False
         game.progBossHealth.Value = 60
-        CallMethod(game, "allowBossExAttck")
+        CallMethod(game, "allowBossExAttack")
         Check(game.picBatk2.Visible AndAlso Not game.picBatk1.Visible, "at 60 the boss did not fire picBatk2")
     End Sub
 
@@ -190,7 +190,7 @@ Module GameTests
 
         game.progBossHealth.Value = 100
         game.picBatk2.Visible = True
-        CallMethod(game, "allowBossExAttck")
+        CallMethod(game, "allowBossExAttack")
         Check(Not game.picBatk1.Visible, "the boss fired while its shot flies")
     End Sub
 End Module
