@@ -52,7 +52,7 @@ Public Class frmMain
     End Sub
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Refresh() 'won't work without this, calibrates co-ordinates
-        PicBossStartLocation = New Point(picEnemy.Location.X, picEnemy.Location.Y - 0)
+        PicBossStartLocation = picEnemy.Location
         picBoss.Location = PicBossStartLocation
         picBoss.Visible = False
         ' The boss is twice the enemy size, 82 by 88 with the designer's 41 by 44 enemy.
@@ -73,7 +73,7 @@ Public Class frmMain
         picEnemy.Visible = False
         picDeath.Visible = False
         picAttack.Visible = False
-        playerEndCutSceneLocation = New Point(picHero.Location)
+        playerEndCutSceneLocation = picHero.Location
 
         ' btnRetry_Click calls this handler again, and this flag keeps the credits from replaying.
         If isgamerun = False Then
@@ -132,11 +132,11 @@ Public Class frmMain
         ' 60 down it fires picBatk2, so after 8 hits (100 minus 40) the larger shot takes over.
         If picBatk1.Visible = False AndAlso picBatk2.Visible = False Then
             If progBossHealth.Value <= 60 Then
-                picBatk2.Location = New Point(picBoss.Location)
+                picBatk2.Location = picBoss.Location
                 picBatk2.Visible = True
             End If
             If progBossHealth.Value > 60 Then
-                picBatk1.Location = New Point(picBoss.Location)
+                picBatk1.Location = picBoss.Location
                 picBatk1.Visible = True
             End If
         End If
@@ -147,16 +147,14 @@ Public Class frmMain
         If picBatk1.Visible = True Then
             picBatk1.Top += 5
             If picBatk1.Location.Y > picHero.Location.Y Then
-                picBatk1.Location = New Point(picBoss.Location)
-                picBatk1.Visible = False
+                picBatk1.Location = picBoss.Location
                 picBatk1.Visible = False
             End If
         End If
         If picBatk2.Visible = True Then
             picBatk2.Top += 5
             If picBatk2.Location.Y > picHero.Location.Y Then
-                picBatk2.Location = New Point(picBoss.Location)
-                picBatk2.Visible = False
+                picBatk2.Location = picBoss.Location
                 picBatk2.Visible = False
             End If
         End If
@@ -326,9 +324,7 @@ Public Class frmMain
             'hero rectangle
             heroRect2.Location = picHero.Location
             heroRect2.Size = picHero.Size
-            Dim C1 As Boolean = CheckCollision(ExAttack1Rect, heroRect2)
-            Dim C2 As Boolean = CheckCollision(ExAttack2Rect, heroRect2)
-            If C1 = True Or C2 = True Then
+            If CheckCollision(ExAttack1Rect, heroRect2) Or CheckCollision(ExAttack2Rect, heroRect2) Then
                 'HERO is destroyed
                 picHero.Visible = False
                 'enemy death animation
@@ -380,14 +376,7 @@ Public Class frmMain
     ''' collide.
     ''' </summary>
     Private Function CheckCollision(attackrect As Rectangle, enemyrect As Rectangle) As Boolean
-        Dim returnvalue As Boolean = False
-
-        If attackrect.IntersectsWith(enemyrect) Then
-            returnvalue = True
-        Else
-            returnvalue = False
-        End If
-        Return returnvalue
+        Return attackrect.IntersectsWith(enemyrect)
     End Function
 
     Private Sub allowAttackToTravel()
@@ -406,7 +395,7 @@ Public Class frmMain
         ' Only one player shot exists; Space is ignored while it is visible.
         If picAttack.Visible = False Then
             If (Keyboard.GetKeyStates(Key.Space) And KeyStates.Down) > 0 Then
-                picAttack.Location = New Point(picHero.Location)
+                picAttack.Location = picHero.Location
                 picAttack.Visible = True
             End If
         End If
